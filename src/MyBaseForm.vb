@@ -1,0 +1,56 @@
+Imports MicroFour.StrataFrame.UI.Windows.Forms
+Imports System.Windows.Forms
+
+Partial Public Class MyBaseForm
+    Inherits StandardForm
+
+    Public Sub New()
+        MyBase.New()
+        InitializeComponent()
+
+    End Sub
+
+    Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        Me.RecursivelyIterateControls(Me)
+        MyBase.OnFormClosing(e)
+
+    End Sub
+
+    Protected Overrides Function IsInputKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
+        If keyData = Keys.Tab Or Keys.Control Then
+            Return True
+        Else
+            Return MyBase.IsInputKey(keyData)
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Function asignada al formulario, para asignar las teclas que generarán ciertos controles del usuario
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
+
+        'LEER!!!!!!!
+        'ESTE EVENTO SE DISPARA AL PRESIONAR CUALQUIER TECLAS!!!!!
+        'ANTES ACTIVEWINDOWCONTROL PERDIA EL FOCO
+
+        Select Case keyData
+            Case Keys.Control Or Keys.Tab
+                Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+            Case Keys.Control Or Keys.E
+                Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+            Case Keys.Control Or Keys.Shift Or Keys.E
+                Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+
+        End Select
+    
+        ' No case returns True, so every key still goes on to the base handling, whether or not
+        ' focus moved.
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
+
+    Private Sub RecursivelyIterateControls(ByVal currentControl As Control)
+
+
+    End Sub
+
+End Class
