@@ -106,10 +106,17 @@ Partial Public Class MyBaseUltraGrid
         ElseIf e.KeyCode = Keys.E AndAlso e.Control Then
             Me.SetFocusToNextControl(True)
         ElseIf e.KeyCode = Keys.Delete AndAlso e.Control Then
-            currentActiveRow.Delete()
+            Me.ActiveRow.Delete()
         Else
             MyBase.OnKeyDown(e)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Moves the focus from the grid to the next (True) or previous (False) control in the form's tab order.
+    ''' </summary>
+    Private Sub SetFocusToNextControl(ByVal forward As Boolean)
+        Me.FindForm.SelectNextControl(Me, forward, True, True, True)
     End Sub
 
     Protected Overrides Sub OnGotFocus(ByVal e As System.EventArgs)

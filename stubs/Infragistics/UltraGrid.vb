@@ -1,0 +1,121 @@
+' Stand-in for the UltraWinGrid library's grid: a DataGridView that takes its columns' captions, order, widths and
+' hidden state from DisplayLayout's bands once it is bound, on its form and initialized, then raises InitializeLayout.
+Imports Infragistics.Win
+
+Namespace Infragistics.Win.UltraWinGrid
+
+    Public Class UltraGrid
+        Inherits DataGridView
+        Implements ISupportInitialize
+
+        Private _initializing As Boolean
+        Private _layoutInitialized As Boolean
+        Private _focusInEditor As Boolean
+        Private _focusFromEditor As Boolean
+
+        Public Event InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs)
+
+        Public Sub New()
+            DisplayLayout = New UltraGridLayout(Me)
+            AllowUserToAddRows = False
+        End Sub
+
+        Public ReadOnly Property DisplayLayout As UltraGridLayout
+
+        ''' <summary>The current row, or Nothing when there is none.</summary>
+        Public ReadOnly Property ActiveRow As UltraGridRow
+            Get
+                If CurrentRow Is Nothing Then Return Nothing
+                Return New UltraGridRow(Me, CurrentRow.Index)
+            End Get
+        End Property
+
+        Friend ReadOnly Property CurrencyManager As CurrencyManager
+            Get
+                Return CType(BindingContext(DataSource, DataMember), CurrencyManager)
+            End Get
+        End Property
+
+        ''' <summary>Ignored while the focus comes back from the grid's own cell editor, which is no focus change.</summary>
+        Public Sub PerformAction(ByVal action As UltraGridAction)
+            If _focusFromEditor Then Return
+            Select Case action
+                Case UltraGridAction.FirstCellInRow
+                    Dim first = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+                    If CurrentRow IsNot Nothing AndAlso first IsNot Nothing Then CurrentCell = CurrentRow.Cells(first.Index)
+                Case UltraGridAction.EnterEditMode
+                    BeginEdit(False)
+            End Select
+        End Sub
+
+        Friend Sub AddNewRow()
+            CurrencyManager.AddNew()
+            Dim first = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+            CurrentCell = Rows(CurrencyManager.Position).Cells(first.Index)
+        End Sub
+
+        Private Sub BeginInit() Implements ISupportInitialize.BeginInit
+            _initializing = True
+        End Sub
+
+        Private Sub EndInit() Implements ISupportInitialize.EndInit
+            _initializing = False
+            ApplyLayout()
+        End Sub
+
+        Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+            _layoutInitialized = False
+            MyBase.OnDataSourceChanged(e)
+        End Sub
+
+        Protected Overrides Sub OnDataBindingComplete(ByVal e As DataGridViewBindingCompleteEventArgs)
+            MyBase.OnDataBindingComplete(e)
+            ApplyLayout()
+        End Sub
+
+        ''' <summary>Takes the focus and ends an edit in progress first, so that the clicked cell becomes current.</summary>
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            Focus()
+            If IsCurrentCellInEditMode Then EndEdit()
+            MyBase.OnMouseDown(e)
+        End Sub
+
+        ''' <summary>
+        ''' The cell editor is part of the grid: when the focus comes back from it, the grid has not newly got the focus,
+        ''' so PerformAction calls from a GotFocus handler are ignored.
+        ''' </summary>
+        Protected Overrides Sub WndProc(ByRef m As Message)
+            Const WM_SETFOCUS As Integer = 7, WM_KILLFOCUS As Integer = 8
+            If m.Msg = WM_KILLFOCUS Then _focusInEditor = EditingControl IsNot Nothing AndAlso m.WParam = EditingControl.Handle
+            _focusFromEditor = m.Msg = WM_SETFOCUS AndAlso _focusInEditor
+            MyBase.WndProc(m)
+            If m.Msg = WM_SETFOCUS Then _focusInEditor = False
+            _focusFromEditor = False
+        End Sub
+
+        Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)
+            If DisplayLayout.Override.AllowUpdate = DefaultableBoolean.False Then e.Cancel = True
+            MyBase.OnCellBeginEdit(e)
+        End Sub
+
+        ''' <summary>Applies the band settings once per binding, then raises InitializeLayout.</summary>
+        Private Sub ApplyLayout()
+            If _layoutInitialized OrElse _initializing OrElse DataSource Is Nothing OrElse FindForm() Is Nothing OrElse Columns.Count = 0 Then Return
+            _layoutInitialized = True
+            If DisplayLayout.Bands.Count > 0 Then
+                Dim settings = DisplayLayout.Bands(0).Columns.Where(Function(c) Columns.Contains(c.Key)).
+                    OrderBy(Function(c) c.Header.VisiblePosition).ToList()
+                For Each setting In settings
+                    Dim column = Columns(setting.Key)
+                    If Not String.IsNullOrEmpty(setting.Header.Caption) Then column.HeaderText = setting.Header.Caption
+                    column.Visible = Not setting.Hidden
+                    If setting.Width > 0 Then column.Width = setting.Width
+                    column.DisplayIndex = settings.IndexOf(setting)
+                Next
+            End If
+            RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
+        End Sub
+
+    End Class
+
+End Namespace
