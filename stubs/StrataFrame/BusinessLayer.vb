@@ -182,8 +182,8 @@ Namespace MicroFour.StrataFrame.Business
             Table.Rows.Add(row)
             _rowIndex = Count - 1
             RaiseEvent SetDefaultValues()
-            SetEditingState(BusinessEditingState.Adding)
             RaiseEvent DataChanged()
+            SetEditingState(BusinessEditingState.Adding)
         End Sub
 
         Public Sub Edit()
@@ -214,15 +214,15 @@ Namespace MicroFour.StrataFrame.Business
             Next
             stored.DataSet.WriteXml(DatabaseFile)
             Table.AcceptChanges()
-            SetEditingState(BusinessEditingState.Idle)
             RaiseEvent DataChanged()
+            SetEditingState(BusinessEditingState.Idle)
         End Sub
 
         Public Sub Undo()
             Table.RejectChanges()
             _rowIndex = Math.Max(Math.Min(_rowIndex, Count - 1), 0)
-            SetEditingState(BusinessEditingState.Idle)
             RaiseEvent DataChanged()
+            SetEditingState(BusinessEditingState.Idle)
         End Sub
 
         Public Sub DeleteCurrentRow()

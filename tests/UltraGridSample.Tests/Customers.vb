@@ -52,6 +52,11 @@ Friend Module Customers
         Return form
     End Function
 
+    ''' <summary>Clicks a button of the form's maintenance toolstrip.</summary>
+    Friend Sub ClickToolStrip(ByVal form As MyForm, ByVal button As String)
+        form.MaintenanceFormToolStrip1.Items.Cast(Of ToolStripItem)().Single(Function(i) i.Text = button).PerformClick()
+    End Sub
+
     Friend Function GridValues(ByVal form As MyForm, ByVal column As String) As String()
         Return form.grdCustomers.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
     End Function
