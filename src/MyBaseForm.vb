@@ -49,8 +49,13 @@ Partial Public Class MyBaseForm
     End Function
 
     Private Sub RecursivelyIterateControls(ByVal currentControl As Control)
-
-
+        For Each childControl As Control In currentControl.Controls
+            If TypeOf childControl Is MyBaseUltraGrid Then
+                Dim grid As MyBaseUltraGrid = CType(childControl, MyBaseUltraGrid)
+                grid.SaveGridLayoutAndLeave(grid)
+            End If
+            Me.RecursivelyIterateControls(childControl)
+        Next
     End Sub
 
 End Class

@@ -12,6 +12,7 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _layoutInitialized As Boolean
         Private _focusInEditor As Boolean
         Private _focusFromEditor As Boolean
+        Private _movingColumn As DataGridViewColumn
 
         Public Event InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs)
 
@@ -73,11 +74,33 @@ Namespace Infragistics.Win.UltraWinGrid
             ApplyLayout()
         End Sub
 
-        ''' <summary>Takes the focus and ends an edit in progress first, so that the clicked cell becomes current.</summary>
+        ''' <summary>
+        ''' Takes the focus and ends an edit in progress first, so that the clicked cell becomes current. A press inside a
+        ''' column header, away from its borders, starts moving that column.
+        ''' </summary>
         Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
             Focus()
             If IsCurrentCellInEditMode Then EndEdit()
+            Dim hit = HitTest(e.X, e.Y)
+            _movingColumn = Nothing
+            If hit.Type = DataGridViewHitTestType.ColumnHeader Then
+                Dim bounds = GetColumnDisplayRectangle(hit.ColumnIndex, False)
+                If e.X > bounds.Left + 4 AndAlso e.X < bounds.Right - 4 Then _movingColumn = Columns(hit.ColumnIndex)
+            End If
             MyBase.OnMouseDown(e)
+        End Sub
+
+        ''' <summary>A column dropped on another column's header takes that column's place.</summary>
+        Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+            Dim hit = HitTest(e.X, e.Y)
+            If _movingColumn IsNot Nothing AndAlso hit.Type = DataGridViewHitTestType.ColumnHeader AndAlso hit.ColumnIndex <> _movingColumn.Index Then
+                Dim order = Columns.Cast(Of DataGridViewColumn)().OrderBy(Function(c) c.DisplayIndex).ToList()
+                order.Remove(_movingColumn)
+                order.Insert(order.IndexOf(Columns(hit.ColumnIndex)), _movingColumn)
+                OrderColumns(order)
+            End If
+            _movingColumn = Nothing
+            MyBase.OnMouseUp(e)
         End Sub
 
         ''' <summary>
@@ -98,6 +121,16 @@ Namespace Infragistics.Win.UltraWinGrid
             MyBase.OnCellBeginEdit(e)
         End Sub
 
+        ''' <summary>
+        ''' Shows the given columns in that order, after any others. Each goes past the end in turn: Mono's DataGridView
+        ''' sorts its columns by DisplayIndex after every change and leaves two columns with the same one in no set order.
+        ''' </summary>
+        Friend Sub OrderColumns(ByVal ordered As IEnumerable(Of DataGridViewColumn))
+            For Each column In ordered
+                column.DisplayIndex = Columns.Count
+            Next
+        End Sub
+
         ''' <summary>Applies the band settings once per binding, then raises InitializeLayout.</summary>
         Private Sub ApplyLayout()
             If _layoutInitialized OrElse _initializing OrElse DataSource Is Nothing OrElse FindForm() Is Nothing OrElse Columns.Count = 0 Then Return
@@ -110,8 +143,8 @@ Namespace Infragistics.Win.UltraWinGrid
                     If Not String.IsNullOrEmpty(setting.Header.Caption) Then column.HeaderText = setting.Header.Caption
                     column.Visible = Not setting.Hidden
                     If setting.Width > 0 Then column.Width = setting.Width
-                    column.DisplayIndex = settings.IndexOf(setting)
                 Next
+                OrderColumns(settings.Select(Function(c) Columns(c.Key)))
             End If
             RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
         End Sub

@@ -88,8 +88,8 @@ Namespace Infragistics.Win.UltraWinGrid
                 Dim column = _grid.Columns(c.@Key)
                 column.Width = CInt(c.@Width)
                 column.Visible = Not CBool(c.@Hidden)
-                column.DisplayIndex = columns.IndexOf(c)
             Next
+            _grid.OrderColumns(columns.Select(Function(c) _grid.Columns(c.@Key)))
         End Sub
     End Class
 

@@ -42,10 +42,11 @@ Friend Module Customers
         Return XElement.Load(DatabaseFile).Elements("Customers")
     End Function
 
-    ''' <summary>Shows a new MyForm, with no saved grid layout, as the program starts it.</summary>
-    Friend Function ShowForm() As MyForm
-        Dim layouts = Path.Combine(Application.StartupPath, "Layouts")
-        If Directory.Exists(layouts) Then Directory.Delete(layouts, True)
+    Friend ReadOnly LayoutsFolder As String = Path.Combine(Application.StartupPath, "Layouts")
+
+    ''' <summary>Shows a new MyForm as the program starts it, by default with no saved grid layout.</summary>
+    Friend Function ShowForm(Optional ByVal keepLayouts As Boolean = False) As MyForm
+        If Not keepLayouts AndAlso Directory.Exists(LayoutsFolder) Then Directory.Delete(LayoutsFolder, True)
         Dim form As New MyForm()
         form.Show()
         Application.DoEvents()
