@@ -33,13 +33,18 @@ Partial Public Class MyBaseForm
         'ESTE EVENTO SE DISPARA AL PRESIONAR CUALQUIER TECLAS!!!!!
         'ANTES ACTIVEWINDOWCONTROL PERDIA EL FOCO
 
+        ' ActiveControl can be a container, such as a ToolStripContainer, that holds the focused control.
+        Dim focusedControl As Control = Me.ActiveControl
+        Do While TypeOf focusedControl Is ContainerControl
+            focusedControl = CType(focusedControl, ContainerControl).ActiveControl
+        Loop
         Select Case keyData
             Case Keys.Control Or Keys.Tab
-                Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+                Me.SelectNextControl(focusedControl, True, True, True, True)
             Case Keys.Control Or Keys.E
-                Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+                Me.SelectNextControl(focusedControl, False, True, True, True)
             Case Keys.Control Or Keys.Shift Or Keys.E
-                Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+                Me.SelectNextControl(focusedControl, True, True, True, True)
 
         End Select
     

@@ -13,6 +13,8 @@ Namespace Infragistics.Win.UltraWinGrid
         Private _focusInEditor As Boolean
         Private _focusFromEditor As Boolean
         Private _movingColumn As DataGridViewColumn
+        Private _editorKeyDown As Boolean
+        Private _keyDownInGrid As Boolean
 
         Public Event InitializeLayout(ByVal sender As Object, ByVal e As InitializeLayoutEventArgs)
 
@@ -42,8 +44,7 @@ Namespace Infragistics.Win.UltraWinGrid
             If _focusFromEditor Then Return
             Select Case action
                 Case UltraGridAction.FirstCellInRow
-                    Dim first = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-                    If CurrentRow IsNot Nothing AndAlso first IsNot Nothing Then CurrentCell = CurrentRow.Cells(first.Index)
+                    If CurrentRow IsNot Nothing Then CurrentCell = CurrentRow.Cells(FirstVisibleColumn.Index)
                 Case UltraGridAction.EnterEditMode
                     BeginEdit(False)
             End Select
@@ -51,9 +52,12 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Friend Sub AddNewRow()
             CurrencyManager.AddNew()
-            Dim first = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-            CurrentCell = Rows(CurrencyManager.Position).Cells(first.Index)
+            CurrentCell = Rows(CurrencyManager.Position).Cells(FirstVisibleColumn.Index)
         End Sub
+
+        Private Function FirstVisibleColumn() As DataGridViewColumn
+            Return Columns.Cast(Of DataGridViewColumn)().Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).First()
+        End Function
 
         Private Sub BeginInit() Implements ISupportInitialize.BeginInit
             _initializing = True
@@ -108,12 +112,39 @@ Namespace Infragistics.Win.UltraWinGrid
         ''' so PerformAction calls from a GotFocus handler are ignored.
         ''' </summary>
         Protected Overrides Sub WndProc(ByRef m As Message)
-            Const WM_SETFOCUS As Integer = 7, WM_KILLFOCUS As Integer = 8
+            Const WM_SETFOCUS As Integer = 7, WM_KILLFOCUS As Integer = 8, WM_KEYDOWN As Integer = &H100
             If m.Msg = WM_KILLFOCUS Then _focusInEditor = EditingControl IsNot Nothing AndAlso m.WParam = EditingControl.Handle
-            _focusFromEditor = m.Msg = WM_SETFOCUS AndAlso _focusInEditor
+            Dim focusFromEditor = _focusFromEditor, keyDownInGrid = _keyDownInGrid
+            If m.Msg = WM_SETFOCUS Then
+                _focusFromEditor = _focusInEditor
+                _focusInEditor = False
+            End If
+            If m.Msg = WM_KEYDOWN Then _keyDownInGrid = True
             MyBase.WndProc(m)
-            If m.Msg = WM_SETFOCUS Then _focusInEditor = False
-            _focusFromEditor = False
+            _focusFromEditor = focusFromEditor
+            _keyDownInGrid = keyDownInGrid
+        End Sub
+
+        ''' <summary>
+        ''' Keys pressed in the cell editor reach the grid's OnKeyDown too, as the editor is part of the grid. A key that
+        ''' came to the grid first and was passed on to the editor reaches it through the grid already.
+        ''' </summary>
+        Protected Overrides Sub OnEditingControlShowing(ByVal e As DataGridViewEditingControlShowingEventArgs)
+            RemoveHandler e.Control.KeyDown, AddressOf EditingControl_KeyDown
+            AddHandler e.Control.KeyDown, AddressOf EditingControl_KeyDown
+            MyBase.OnEditingControlShowing(e)
+        End Sub
+
+        Private Sub EditingControl_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+            If _keyDownInGrid Then Return
+            _editorKeyDown = True
+            OnKeyDown(e)
+            _editorKeyDown = False
+        End Sub
+
+        ''' <summary>A key from the cell editor is the editor's to process, not the DataGridView's.</summary>
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            If Not _editorKeyDown Then MyBase.OnKeyDown(e)
         End Sub
 
         Protected Overrides Sub OnCellBeginEdit(ByVal e As DataGridViewCellCancelEventArgs)

@@ -183,8 +183,9 @@ Namespace Infragistics.Win.UltraWinGrid
 
         Public ReadOnly Property Index As Integer
 
-        ''' <summary>Removes the row from the grid's data source.</summary>
+        ''' <summary>Ends a cell edit in progress, then removes the row from the grid's data source.</summary>
         Public Sub Delete()
+            _grid.EndEdit()
             _grid.CurrencyManager.RemoveAt(Index)
         End Sub
     End Class

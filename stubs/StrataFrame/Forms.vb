@@ -9,13 +9,17 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
         Inherits Attribute
     End Class
 
-    ''' <summary>A form whose Add, Edit, Save, Undo and Delete act on its PrimaryBusinessObject.</summary>
+    ''' <summary>
+    ''' A form whose Add, Edit, Save, Undo and Delete act on its PrimaryBusinessObject. Add, Save, Undo and Delete first
+    ''' commit a cell edit in progress in the form's grids, so that they act on what the grid shows.
+    ''' </summary>
     Public Class StandardForm
         Inherits Form
 
         Public Property PrimaryBusinessObject As BusinessLayer
 
         Public Sub Add()
+            EndEdits(Me)
             PrimaryBusinessObject.Add()
         End Sub
 
@@ -23,17 +27,18 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             PrimaryBusinessObject.Edit()
         End Sub
 
-        ''' <summary>Commits the grids' edits in progress, then saves.</summary>
         Public Sub Save()
             EndEdits(Me)
             PrimaryBusinessObject.Save()
         End Sub
 
         Public Sub Undo()
+            EndEdits(Me)
             PrimaryBusinessObject.Undo()
         End Sub
 
         Public Sub Delete()
+            EndEdits(Me)
             PrimaryBusinessObject.DeleteCurrentRow()
         End Sub
 
@@ -134,10 +139,12 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
             Next
         End Sub
 
+        ''' <summary>Focuses the control, or a container's first focusable child; False when the focus did not get there.</summary>
         Private Shared Function Enter(ByVal target As Control) As Boolean
-            If Not target.HasChildren Then Return target.CanFocus AndAlso target.Focus()
-            Dim child = target.Controls.Cast(Of Control)().OrderBy(Function(c) c.TabIndex).FirstOrDefault(Function(c) c.CanFocus)
-            Return child IsNot Nothing AndAlso child.Focus()
+            Dim focusable = If(target.HasChildren, target.Controls.Cast(Of Control)().OrderBy(Function(c) c.TabIndex).FirstOrDefault(Function(c) c.CanFocus), target)
+            If focusable Is Nothing OrElse Not focusable.CanFocus Then Return False
+            focusable.Focus()
+            Return target.ContainsFocus
         End Function
     End Class
 
@@ -165,6 +172,18 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         Public Property ParentContainer As ContainerControl
         Public Property IgnoreManageReadOnlyState As Boolean
+
+        ''' <summary>
+        ''' A Leave handler that moves the focus has the last word, as in .NET: Mono finishes its own focus change after
+        ''' the handler, so the handler's choice is focused again once that is done.
+        ''' </summary>
+        Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+            Dim container = GetContainerControl()
+            Dim focusing = container.ActiveControl
+            MyBase.OnLeave(e)
+            Dim chosen = container.ActiveControl
+            If chosen IsNot focusing AndAlso chosen IsNot Nothing Then BeginInvoke(New Action(Sub() chosen.Focus()))
+        End Sub
     End Class
 
     Public Class TabControl
