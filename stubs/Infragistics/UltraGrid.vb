@@ -1,6 +1,5 @@
 ' Stand-in for the UltraWinGrid library's grid: a DataGridView that takes its columns' captions, order, widths and
 ' hidden state from DisplayLayout's bands once it is bound, on its form and initialized, then raises InitializeLayout.
-Imports Infragistics.Win
 
 Namespace Infragistics.Win.UltraWinGrid
 

@@ -1,6 +1,5 @@
 ' Stand-in for the UltraWinGrid library's layout types: the band and column settings that UltraGrid applies to its
 ' DataGridView columns, the layout file, and plain stored display settings.
-Imports Infragistics.Win
 
 Namespace Infragistics.Win.UltraWinGrid
 
