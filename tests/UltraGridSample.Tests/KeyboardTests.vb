@@ -33,7 +33,7 @@ Public Class KeyboardTests
         Using xdotool = Process.Start("xdotool", "mousemove 300 300 key --delay 20 " & keys)
             xdotool.WaitForExit()
         End Using
-        Await Task.Delay(200)
+        Await Task.Delay(300)
     End Function
 
     <Fact>
