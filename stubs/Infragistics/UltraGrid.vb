@@ -176,7 +176,7 @@ Namespace Infragistics.Win.UltraWinGrid
                 Next
                 OrderColumns(settings.Select(Function(c) Columns(c.Key)))
             End If
-            RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs(DisplayLayout))
+            RaiseEvent InitializeLayout(Me, New InitializeLayoutEventArgs())
         End Sub
 
     End Class

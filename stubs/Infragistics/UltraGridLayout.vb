@@ -34,12 +34,6 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class InitializeLayoutEventArgs
         Inherits EventArgs
-
-        Public Sub New(ByVal layout As UltraGridLayout)
-            Me.Layout = layout
-        End Sub
-
-        Public ReadOnly Property Layout As UltraGridLayout
     End Class
 
     Public Class UltraGridLayout
@@ -134,10 +128,8 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class UltraGridBand
         Public Sub New(ByVal key As String, ByVal parentIndex As Integer)
-            Me.Key = key
         End Sub
 
-        Public ReadOnly Property Key As String
         Public ReadOnly Property Columns As New ColumnsCollection
         Friend Property Grid As UltraGrid
 
