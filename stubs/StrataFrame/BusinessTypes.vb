@@ -34,7 +34,6 @@ Namespace MicroFour.StrataFrame.Business
     End Class
 
     Public Class RequiredFieldsCollection
-        Inherits List(Of String)
     End Class
 
     Public Interface IBusinessParentRelationship
