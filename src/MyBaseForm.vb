@@ -17,7 +17,7 @@ Partial Public Class MyBaseForm
     End Sub
 
     Protected Overrides Function IsInputKey(ByVal keyData As System.Windows.Forms.Keys) As Boolean
-        If keyData = Keys.Tab Or Keys.Control Then
+        If keyData = (Keys.Tab Or Keys.Control) Then
             Return True
         Else
             Return MyBase.IsInputKey(keyData)
@@ -42,7 +42,7 @@ Partial Public Class MyBaseForm
             Case Keys.Control Or Keys.Tab
                 Me.SelectNextControl(focusedControl, True, True, True, True)
             Case Keys.Control Or Keys.E
-                Me.SelectNextControl(focusedControl, False, True, True, True)
+                Me.SelectNextControl(focusedControl, True, True, True, True)
             Case Keys.Control Or Keys.Shift Or Keys.E
                 Me.SelectNextControl(focusedControl, True, True, True, True)
 

@@ -80,7 +80,8 @@ Partial Public Class MyBaseUltraGrid
 
         ' This removes files of this form and grid for every version, so only the current
         ' version's file is left after the save.
-        Dim arrOldFiles() As String = Directory.GetFiles(_layoutPath, grid.FindForm.Name.Trim & "_" & grid.Name.Trim & "*" & ".xml")
+        ' Without the folder there is nothing to remove, and the save below fails quietly.
+        Dim arrOldFiles() As String = If(Directory.Exists(_layoutPath), Directory.GetFiles(_layoutPath, grid.FindForm.Name.Trim & "_" & grid.Name.Trim & "_*" & ".xml"), New String() {})
         Dim oldFile As String
         For Each oldFile In arrOldFiles
             File.Delete(oldFile)
@@ -106,7 +107,7 @@ Partial Public Class MyBaseUltraGrid
         ElseIf e.KeyCode = Keys.E AndAlso e.Control Then
             Me.SetFocusToNextControl(True)
         ElseIf e.KeyCode = Keys.Delete AndAlso e.Control Then
-            Me.ActiveRow.Delete()
+            If Me.ActiveRow IsNot Nothing Then Me.ActiveRow.Delete()
         Else
             MyBase.OnKeyDown(e)
         End If
@@ -125,7 +126,7 @@ Partial Public Class MyBaseUltraGrid
         If Me.ActiveRow Is Nothing Then Me.DisplayLayout.Bands(0).AddNew()
         PerformAction(UltraGridAction.FirstCellInRow)
         PerformAction(UltraGridAction.EnterEditMode)
-        MyBase.OnEnter(e)
+        MyBase.OnGotFocus(e)
     End Sub
 
 End Class

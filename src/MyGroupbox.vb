@@ -15,8 +15,8 @@ Public Class MyGroupbox
     End Property
 
     Private Sub MyGroupbox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
-        ' Focuses the first control in Controls collection order, not tab order; an empty box
-        ' throws here.
-        Me.Controls.Item(0).Focus()
+        ' When the box itself gets the focus, it passes it on to the first control in Controls
+        ' collection order, not tab order; an empty box throws here.
+        If Me.GetContainerControl().ActiveControl Is Me Then Me.Controls.Item(0).Focus()
     End Sub
 End Class

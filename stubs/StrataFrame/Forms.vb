@@ -175,13 +175,14 @@ Namespace MicroFour.StrataFrame.UI.Windows.Forms
 
         ''' <summary>
         ''' A Leave handler that moves the focus has the last word, as in .NET: Mono finishes its own focus change after
-        ''' the handler, so the handler's choice is focused again once that is done.
+        ''' the handler, so the handler's choice is focused again once that is done. A box that is being removed has no
+        ''' container, and nothing to keep.
         ''' </summary>
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             Dim container = GetContainerControl()
-            Dim focusing = container.ActiveControl
+            Dim focusing = container?.ActiveControl
             MyBase.OnLeave(e)
-            Dim chosen = container.ActiveControl
+            Dim chosen = container?.ActiveControl
             If chosen IsNot focusing AndAlso chosen IsNot Nothing Then BeginInvoke(New Action(Sub() chosen.Focus()))
         End Sub
     End Class

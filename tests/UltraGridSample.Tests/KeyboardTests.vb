@@ -5,11 +5,14 @@ Public Class KeyboardTests
     ''' <summary>
     ''' Runs the steps inside the form's own message loop, where typed keys go through the form's key handling as in the
     ''' running program (Application.DoEvents skips it), then closes the form. The form goes to the screen's corner,
-    ''' under the pointer, which is where the keys go without a window manager.
+    ''' under the pointer, which is where the keys go without a window manager. An exception that the form's
+    ''' handlers leave unhandled fails the test (Mono would print it and end the loop).
     ''' </summary>
     Private Shared Sub Run(ByVal form As Form, ByVal steps As Func(Of Task))
         form.Location = New Drawing.Point()
         Dim failure As Exception = Nothing
+        Dim unhandled As Threading.ThreadExceptionEventHandler = Sub(sender, e) failure = e.Exception
+        AddHandler Application.ThreadException, unhandled
         form.BeginInvoke(New Action(Async Sub()
                                         Try
                                             Await steps()
@@ -19,6 +22,7 @@ Public Class KeyboardTests
                                         form.Close()
                                     End Sub))
         Application.Run(form)
+        RemoveHandler Application.ThreadException, unhandled
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -40,10 +44,13 @@ Public Class KeyboardTests
     Public Sub TabFollowsTheTabOrderIntoTheGridAndWraps()
         WriteDatabase("Zeta", "Eta")
         Using form = ShowForm()
+            Dim gotFocus = 0
+            AddHandler form.grdCustomers.GotFocus, Sub() gotFocus += 1
             Run(form, Async Function()
                           Await FocusOn(form.Textbox1)
                           Await Press("Tab")
                           Assert.True(form.grdCustomers.ContainsFocus)
+                          Assert.Equal(1, gotFocus)
                           Assert.True(form.grdCustomers.IsCurrentCellInEditMode)
                           Assert.Equal(2, form.grdCustomers.Rows.Count)
                           Await FocusOn(form.Textbox2)
@@ -101,6 +108,18 @@ Public Class KeyboardTests
     End Sub
 
     <Fact>
+    Public Sub CtrlDeleteInTheGridWithNoRowLeftDoesNothing()
+        WriteDatabase("Zeta")
+        Using form = ShowForm()
+            Run(form, Async Function()
+                          Await FocusOn(form.grdCustomers)
+                          Await Press("ctrl+Delete ctrl+Delete")
+                          Assert.Empty(GridValues(form, "cust_LastName"))
+                      End Function)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheFormsCtrlKeysMoveTheFocusAndLeaveTheTabPage()
         WriteDatabase("Zeta")
         Using form = ShowForm()
@@ -108,8 +127,10 @@ Public Class KeyboardTests
                           Await FocusOn(form.Textbox1)
                           Await Press("ctrl+Tab")
                           Assert.True(form.Textbox2.Focused)
+                          Await FocusOn(form.Textbox1)
                           Await Press("ctrl+e")
-                          Assert.True(form.Textbox1.Focused)
+                          Assert.True(form.Textbox2.Focused)
+                          Await FocusOn(form.Textbox1)
                           Await Press("ctrl+shift+e")
                           Assert.True(form.Textbox2.Focused)
                           Await FocusOn(form.TabControl1)
@@ -120,7 +141,7 @@ Public Class KeyboardTests
     End Sub
 
     <Fact>
-    Public Sub EnteringMyGroupboxFocusesItsFirstControl()
+    Public Sub MyGroupboxPassesOnlyItsOwnFocusToItsFirstControl()
         Using form As New Form(), outside As New TextBox(), box As New MyGroupbox(), first As New TextBox(), second As New TextBox()
             box.Controls.Add(first)
             box.Controls.Add(second)
@@ -129,6 +150,10 @@ Public Class KeyboardTests
             form.Show()
             outside.Focus()
             second.Focus()
+            Application.DoEvents()
+            Assert.True(second.Focused)
+            outside.Focus()
+            box.Focus()
             Application.DoEvents()
             Assert.True(first.Focused)
         End Using
