@@ -166,18 +166,17 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class UltraGridRow
         Private ReadOnly _grid As UltraGrid
+        Private ReadOnly _index As Integer
 
         Friend Sub New(ByVal grid As UltraGrid, ByVal index As Integer)
             _grid = grid
-            Me.Index = index
+            _index = index
         End Sub
-
-        Public ReadOnly Property Index As Integer
 
         ''' <summary>Ends a cell edit in progress, then removes the row from the grid's data source.</summary>
         Public Sub Delete()
             _grid.EndEdit()
-            _grid.CurrencyManager.RemoveAt(Index)
+            _grid.CurrencyManager.RemoveAt(_index)
         End Sub
     End Class
 
