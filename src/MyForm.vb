@@ -1,5 +1,4 @@
 Imports MicroFour.StrataFrame.Business
-Imports MicroFour.StrataFrame.UI
 
 Public Class MyForm
     Inherits MyBaseForm

@@ -1,4 +1,3 @@
-Imports System.Drawing.Printing
 Imports System.Windows.Forms
 
 Public Class MyTabControl
